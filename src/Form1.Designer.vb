@@ -48,6 +48,7 @@ Partial Class Form1
         '
         'comboBox1
         '
+        Me.comboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.comboBox1.FormattingEnabled = True
         Me.comboBox1.Location = New System.Drawing.Point(28, 63)
         Me.comboBox1.Name = "comboBox1"

@@ -12,10 +12,11 @@ Public Class Form1
             ' the items from GetLogicalDrives.
             If OsDrive <> comboBox1.Text Then
                 DriveDword = Driv(comboBox1.Text)
-                regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Regpath, True)
+                regkey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Regpath)
                 ' Writes a single bit and replaces any earlier value, so only one drive is hidden
                 ' at a time.
                 regkey.SetValue("NoViewOnDrive", CType(DriveDword, Int32), Microsoft.Win32.RegistryValueKind.DWord)
+                regkey.Close()
                 ' The message box is modal, so the shell restart waits until it is dismissed.
                 MessageBox.Show("Drive was successful Locked")
                 ' The shell reads the policy only when it starts, so every explorer process is
@@ -114,8 +115,8 @@ Public Class Form1
 
     Private Sub buttonUnlock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonUnlock.Click
         regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Regpath, True)
-        ' Deletes only when the value exists, so a missing value reports "No Locked Drive".
-        If regkey.GetValue("NoViewOnDrive") IsNot Nothing Then
+        ' Deletes only when the key and value exist, so a missing one reports "No Locked Drive".
+        If regkey IsNot Nothing AndAlso regkey.GetValue("NoViewOnDrive") IsNot Nothing Then
             regkey.DeleteValue("NoViewOnDrive")
             MessageBox.Show("Drive was successful UnLocked")
             For Each p As Process In Process.GetProcessesByName("explorer")
@@ -125,6 +126,7 @@ Public Class Form1
         Else
             MessageBox.Show("There is No Locked Drive")
         End If
+        If regkey IsNot Nothing Then regkey.Close()
     End Sub
 
     Private Sub comboBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles comboBox1.KeyPress

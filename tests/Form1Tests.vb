@@ -63,10 +63,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub UnlockWithNoValueSaysNoDriveIsLocked()
+    Public Sub UnlockWithNoValueOrKeySaysNoDriveIsLocked()
         Registry.CurrentUser.OpenSubKey(Regpath, True).DeleteValue("NoViewOnDrive", False)
         Using form = ShownForm()
-            Assert.Equal({"There is No Locked Drive"}, Messages(AddressOf CType(form.Controls("buttonUnlock"), Button).PerformClick))
+            Dim unlock = CType(form.Controls("buttonUnlock"), Button)
+            Assert.Equal({"There is No Locked Drive"}, Messages(AddressOf unlock.PerformClick))
+            Registry.CurrentUser.DeleteSubKey(Regpath)
+            Try
+                Assert.Equal({"There is No Locked Drive"}, Messages(AddressOf unlock.PerformClick))
+            Finally
+                Registry.CurrentUser.CreateSubKey(Regpath)
+            End Try
         End Using
     End Sub
 
