@@ -5,7 +5,7 @@ Public Class Form1
     Dim DriveDword As Integer
     Dim Loc As Integer
 
-    Private Sub button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonLock.Click
+    Private Sub buttonLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonLock.Click
         OsDrive = System.IO.Path.GetPathRoot(Environment.SystemDirectory)
         If comboBox1.Text.Length > 0 Then
             ' Both sides use the "X:\" form, because GetPathRoot of the system directory matches
