@@ -1,6 +1,6 @@
 Public Class Form1
     Dim regkey As Microsoft.Win32.RegistryKey
-    Dim Regpath As String = ("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer")
+    Dim Regpath As String = "Software\Microsoft\Windows\CurrentVersion\Policies\Explorer"
     Dim OsDrive As String
     Dim DriveDword As Integer
     Dim Loc As Integer
@@ -15,7 +15,7 @@ Public Class Form1
                 regkey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Regpath)
                 ' Writes a single bit and replaces any earlier value, so only one drive is hidden
                 ' at a time.
-                regkey.SetValue("NoViewOnDrive", CType(DriveDword, Int32), Microsoft.Win32.RegistryValueKind.DWord)
+                regkey.SetValue("NoViewOnDrive", DriveDword, Microsoft.Win32.RegistryValueKind.DWord)
                 regkey.Close()
                 ' The message box is modal, so the shell restart waits until it is dismissed.
                 MessageBox.Show("Drive was successful Locked")
